@@ -38,8 +38,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Loads a recording: a fixed-size ASCII header with per-sensor offsets, then binary frames. It
-    ''' rebuilds every sensor, the combined magnitude and its filtered form, then redraws and
-    ''' recomputes the stops.
+    ''' rebuilds every sensor, the combined magnitude and its filtered form, then recomputes the
+    ''' stops and redraws.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Using dlg As New OpenFileDialog()
@@ -173,10 +173,9 @@ Public Class Form1
 
                     ' isLoaded must be set before Draw, which draws nothing otherwise.
                     isLoaded = True
-                    ' Draw runs before CalcStops, so boxes drawn now come from mEsList as it stood
-                    ' before this load; the new stops show on the next redraw.
-                    Draw()
+                    ' CalcStops runs before Draw, so the boxes drawn now are this recording's stops.
                     CalcStops()
+                    Draw()
                     mFilename = dlg.SafeFileName
                     mPath = Path.GetDirectoryName(dlg.FileName)
                     Me.Text = mFilename & "    -    Data index = " & TrackBar1.Value.ToString()
