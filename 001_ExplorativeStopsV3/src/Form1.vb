@@ -198,7 +198,7 @@ Public Class Form1
         Dim sensorData(29) As Byte
 
         ' look for data
-        While i < l - 11
+        While i < l - 33
             startI = i
             b = data(i) : i += 1
             If b = 60 Then
