@@ -117,6 +117,9 @@ Public Class Form1
                     End If
                 Catch ex As Exception
 
+                Finally
+                    ' A port that did not answer as the device is closed before the next one is tried.
+                    If mStatus <> STATUS.CONECTED Then mSerial.Dispose()
                 End Try
             Next
 
@@ -164,7 +167,9 @@ Public Class Form1
         Dim ser As SerialPort = CType(sender, SerialPort)
         Dim buffer As Integer = ser.BytesToRead
         Dim data(buffer - 1) As Byte
-        ser.Read(data, 0, buffer)
+        ' Read may return fewer bytes than BytesToRead reported; only those are kept.
+        buffer = ser.Read(data, 0, buffer)
+        ReDim Preserve data(buffer - 1)
         ' write to file
         Try
             mFileWriter.Write(data, 0, buffer)
@@ -269,6 +274,8 @@ Public Class Form1
 
                         g.DrawLines(p, points)
                     End Using
+                    p.Dispose()
+                    pGrid.Dispose()
 
                     PictureBox1.BackgroundImage = bmp
                     PictureBox1.BackgroundImageLayout = ImageLayout.Zoom
@@ -464,6 +471,11 @@ Public Class Form1
             ptr = cnt
         End While
 
+        ' With no valid frame there is nothing to average: the calibration fails and the offsets stay.
+        If xAcc1Avg.Count = 0 Then
+            Throw New IO.InvalidDataException("No valid frame arrived.")
+        End If
+
         ' calculate average
         ' -------------------------------------------------------------------------------------------------------------
         mXoff1 = 0
@@ -498,8 +510,7 @@ Public Class Form1
             mYoff5 += yAcc5Avg(i)
             mZoff5 += zAcc5Avg(i)
         Next
-        ' With no valid frame the count is 0, and each offset becomes NaN (0/0 in Single) rather
-        ' than raising an exception.
+        ' The count is at least 1 here, as a run with no valid frame ended above.
         mXoff1 /= xAcc1Avg.Count
         mYoff1 /= xAcc1Avg.Count
         mZoff1 /= xAcc1Avg.Count
@@ -524,6 +535,12 @@ Public Class Form1
         ' Status must be back to CONECTED before SerialStop, which does nothing in LOCKED.
         mStatus = STATUS.CONECTED
         SerialStop()
+        ' A read that timed out, or no valid frame: the calibration is not done and nothing changes.
+        If e.Error IsNot Nothing Then
+            Button3.Text = "Zero calibration"
+            MessageBox.Show("Calibration failed." & vbCrLf & e.Error.Message)
+            Exit Sub
+        End If
         ' Label numbers do not follow sensor order: sensors 1 to 5 map to Label5, Label9, Label13,
         ' Label7 and Label11, each next to its "Offset n" caption.
         Label5.Text = Math.Round(mXoff1, 2).ToString & " / " & Math.Round(mYoff1, 2).ToString & " / " & Math.Round(mZoff1, 2).ToString
