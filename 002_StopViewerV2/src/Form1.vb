@@ -45,7 +45,7 @@ Public Class Form1
         Using dlg As New OpenFileDialog()
             dlg.Filter = "Explorative Stops Data (*.esd)|*.esd"
             If dlg.ShowDialog() = DialogResult.OK Then
-                Using reader As New BinaryReader(File.Open(dlg.FileName, FileMode.Open))
+                Using reader As New BinaryReader(File.OpenRead(dlg.FileName))
                     ' The header is always read as exactly 251 bytes, so the first frame search
                     ' starts at byte 251 whatever the header text length.
                     Dim data() As Byte = reader.ReadBytes(251)
@@ -188,7 +188,8 @@ Public Class Form1
     ''' Picks the plot from the radio buttons. The two all-sensor views ignore the axis choice.
     ''' </summary>
     Private Sub Draw()
-        If isLoaded Then
+        ' DrawLines needs two points, so a view with fewer samples than that stays as it was.
+        If isLoaded AndAlso ViewLength() > 1 Then
             If RadioButton1.Checked Then
                 If RadioButton7.Checked Then
                     DrawSingleSensors(0)
@@ -232,6 +233,13 @@ Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' The samples in view: IMG_W, or fewer where the recording ends inside the plot window.
+    ''' </summary>
+    Private Function ViewLength() As Integer
+        Return Math.Min(IMG_W, mAllSensorsSum.Length - TrackBar1.Value)
+    End Function
+
     Private Sub DrawSingleSensors(ByVal sensorIndex As Integer)
         Using g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.Transparent)
@@ -239,9 +247,9 @@ Public Class Form1
             Dim pen1 As New Pen(Color.FromArgb(244, 182, 232), 3)
             Dim pen2 As New Pen(Color.FromArgb(207, 215, 218), 5)
 
-            Dim po(IMG_W - 1) As Point
+            Dim po(ViewLength() - 1) As Point
 
-            For i = 0 To IMG_W - 1
+            For i = 0 To po.Length - 1
                 po(i).X = i
                 ' Baseline is 20 px above the bottom at 70 px per unit, and the ticks below mark
                 ' whole units up to 9. A value of 1.5 lands on row 720 - 20 - 105 = 595.
@@ -275,9 +283,9 @@ Public Class Form1
             Dim pen2 As New Pen(Color.FromArgb(244, 182, 232), 3)
             Dim pen3 As New Pen(Color.FromArgb(148, 10, 177), 3)
 
-            Dim px(IMG_W - 1), py(IMG_W - 1), pz(IMG_W - 1) As Point
+            Dim px(ViewLength() - 1), py(ViewLength() - 1), pz(ViewLength() - 1) As Point
 
-            For i = 0 To IMG_W - 1
+            For i = 0 To px.Length - 1
                 px(i).X = i
                 ' The zero line is at row 360, and each axis is plotted at 40 px per unit above or
                 ' below it.
@@ -334,9 +342,9 @@ Public Class Form1
             Dim pen1 As New Pen(Color.FromArgb(244, 182, 232), 3)
             Dim pen2 As New Pen(Color.FromArgb(207, 215, 218), 5)
 
-            Dim po(IMG_W - 1) As Point
+            Dim po(ViewLength() - 1) As Point
 
-            For i = 0 To IMG_W - 1
+            For i = 0 To po.Length - 1
                 po(i).X = i
                 po(i).Y = IMG_H - 20 - mAllSensorsSum(i + TrackBar1.Value) * 70
             Next
@@ -366,10 +374,10 @@ Public Class Form1
             Dim pen2 As New Pen(Color.FromArgb(207, 215, 218), 3)
             Dim pen3 As New Pen(Color.FromArgb(175, 36, 153), 3)
 
-            Dim po(IMG_W - 1) As Point
-            Dim poF(IMG_W - 1) As Point
+            Dim po(ViewLength() - 1) As Point
+            Dim poF(ViewLength() - 1) As Point
 
-            For i = 0 To IMG_W - 1
+            For i = 0 To po.Length - 1
                 po(i).X = i
                 ' The upper half shows the raw magnitude at 70 px per unit from row 340. The lower
                 ' half shows the absolute filtered value at 140 px per unit from row 700, with
@@ -397,8 +405,8 @@ Public Class Form1
             g.DrawLines(pen3, poF)
 
             For i = 0 To mEsList.Count - 1
-                If mEsList(i).StartIndex >= TrackBar1.Value Or mEsList(i).StartIndex < TrackBar1.Value + IMG_W Then
-                    If mEsList(i).StopIndex >= TrackBar1.Value Or mEsList(i).StopIndex < TrackBar1.Value + IMG_W Then
+                If mEsList(i).StartIndex < TrackBar1.Value + IMG_W Then
+                    If mEsList(i).StopIndex >= TrackBar1.Value Then
 
                         Dim x, y, w, h As Integer
                         Dim sta, sto As Integer

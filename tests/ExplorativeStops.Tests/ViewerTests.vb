@@ -60,6 +60,10 @@ Public Class ViewerTests
         Load("walk.esd", Waves(1500))
         Assert.Equal("walk.esd    -    Data index = 0", mForm.Text)
         Assert.Equal(1500 - 1280, Dialogs.Named(Of TrackBar)(mForm, "TrackBar1").Maximum)
+
+        ' A recording shorter than the plot is drawn up to its end.
+        Load("short.esd", Waves(1000))
+        Assert.Equal("short.esd    -    Data index = 0", mForm.Text)
     End Sub
 
     <Fact>
