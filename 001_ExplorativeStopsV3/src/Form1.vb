@@ -53,8 +53,7 @@ Public Class Form1
     Private Const IMG_H As Integer = 214
     Private bmp As New Bitmap(IMG_W, IMG_H)
     ''' <summary>
-    ''' Holds IMG_W samples, with index 0 the newest. DrawValue hard-codes 999 and points(999), so
-    ''' changing IMG_W means changing those too.
+    ''' Holds IMG_W samples, with index 0 the newest.
     ''' </summary>
     Private values(IMG_W - 1) As Double
 
@@ -241,14 +240,14 @@ Public Class Form1
                     ' shift all values in index so that we can add the latest value at index = 0
                     '---- draw to image
 
-                    For k As Integer = 999 To 1 Step -1
+                    For k As Integer = IMG_W - 1 To 1 Step -1
                         values(k) = values(k - 1)
                     Next
                     ' This is the length of all 15 offset-corrected axes together. If only x1 is
                     ' off by 3 and y2 by 4, the value is 5.
                     values(0) = Math.Sqrt((sm1 * sm1) + (sm2 * sm2) + (sm3 * sm3) + (sm4 * sm4) + (sm5 * sm5))
 
-                    Dim points(999) As Point
+                    Dim points(IMG_W - 1) As Point
                     For k As Integer = 0 To points.Length - 1
                         points(k).X = k
                         ' The baseline is y = 200, at 20 px per unit. A value of 5 plots at y =
