@@ -211,21 +211,21 @@ Public Class Form1
                 ' Big-endian signed 16-bit, high byte first. The Short shift wraps, so a high byte
                 ' of 128 or more gives a negative value. Bytes 26,186 give 6842, which is 1.0.
                 ' Bytes 229,70 give -6842, which is -1.0.
-                Dim xAcc1 As Single = CType(CType(CShort(sensorData(0)) << 8 Or sensorData(1), Short) / 6842, Single)
-                Dim yAcc1 As Single = CType(CType(CShort(sensorData(2)) << 8 Or sensorData(3), Short) / 6842, Single)
-                Dim zAcc1 As Single = CType(CType(CShort(sensorData(4)) << 8 Or sensorData(5), Short) / 6842, Single)
-                Dim xAcc2 As Single = CType(CType(CShort(sensorData(6)) << 8 Or sensorData(7), Short) / 6842, Single)
-                Dim yAcc2 As Single = CType(CType(CShort(sensorData(8)) << 8 Or sensorData(9), Short) / 6842, Single)
-                Dim zAcc2 As Single = CType(CType(CShort(sensorData(10)) << 8 Or sensorData(11), Short) / 6842, Single)
-                Dim xAcc3 As Single = CType(CType(CShort(sensorData(12)) << 8 Or sensorData(13), Short) / 6842, Single)
-                Dim yAcc3 As Single = CType(CType(CShort(sensorData(14)) << 8 Or sensorData(15), Short) / 6842, Single)
-                Dim zAcc3 As Single = CType(CType(CShort(sensorData(16)) << 8 Or sensorData(17), Short) / 6842, Single)
-                Dim xAcc4 As Single = CType(CType(CShort(sensorData(18)) << 8 Or sensorData(19), Short) / 6842, Single)
-                Dim yAcc4 As Single = CType(CType(CShort(sensorData(20)) << 8 Or sensorData(21), Short) / 6842, Single)
-                Dim zAcc4 As Single = CType(CType(CShort(sensorData(22)) << 8 Or sensorData(23), Short) / 6842, Single)
-                Dim xAcc5 As Single = CType(CType(CShort(sensorData(24)) << 8 Or sensorData(25), Short) / 6842, Single)
-                Dim yAcc5 As Single = CType(CType(CShort(sensorData(26)) << 8 Or sensorData(27), Short) / 6842, Single)
-                Dim zAcc5 As Single = CType(CType(CShort(sensorData(28)) << 8 Or sensorData(29), Short) / 6842, Single)
+                Dim xAcc1 As Single = (CShort(sensorData(0)) << 8 Or sensorData(1)) / 6842
+                Dim yAcc1 As Single = (CShort(sensorData(2)) << 8 Or sensorData(3)) / 6842
+                Dim zAcc1 As Single = (CShort(sensorData(4)) << 8 Or sensorData(5)) / 6842
+                Dim xAcc2 As Single = (CShort(sensorData(6)) << 8 Or sensorData(7)) / 6842
+                Dim yAcc2 As Single = (CShort(sensorData(8)) << 8 Or sensorData(9)) / 6842
+                Dim zAcc2 As Single = (CShort(sensorData(10)) << 8 Or sensorData(11)) / 6842
+                Dim xAcc3 As Single = (CShort(sensorData(12)) << 8 Or sensorData(13)) / 6842
+                Dim yAcc3 As Single = (CShort(sensorData(14)) << 8 Or sensorData(15)) / 6842
+                Dim zAcc3 As Single = (CShort(sensorData(16)) << 8 Or sensorData(17)) / 6842
+                Dim xAcc4 As Single = (CShort(sensorData(18)) << 8 Or sensorData(19)) / 6842
+                Dim yAcc4 As Single = (CShort(sensorData(20)) << 8 Or sensorData(21)) / 6842
+                Dim zAcc4 As Single = (CShort(sensorData(22)) << 8 Or sensorData(23)) / 6842
+                Dim xAcc5 As Single = (CShort(sensorData(24)) << 8 Or sensorData(25)) / 6842
+                Dim yAcc5 As Single = (CShort(sensorData(26)) << 8 Or sensorData(27)) / 6842
+                Dim zAcc5 As Single = (CShort(sensorData(28)) << 8 Or sensorData(29)) / 6842
 
                 i += 30
                 b2 = data(i) : b3 = data(i + 1) : b4 = data(i + 2) : i += 3
@@ -419,27 +419,27 @@ Public Class Form1
         Dim cnt As Integer = 0
 
         While ptr < bytesToRead
-            b1 = CType(mSerial.ReadByte(), Byte) : cnt += 1
+            b1 = mSerial.ReadByte() : cnt += 1
             If b1 = 60 Then   ' 60 = <
                 For i As Integer = 0 To 29
                     sensorData(i) = mSerial.ReadByte() : cnt += 1
                 Next
 
-                xAcc1 = CType(CShort(sensorData(0)) << 8 Or sensorData(1), Short) / 6842
-                yAcc1 = CType(CShort(sensorData(2)) << 8 Or sensorData(3), Short) / 6842
-                zAcc1 = CType(CShort(sensorData(4)) << 8 Or sensorData(5), Short) / 6842
-                xAcc2 = CType(CShort(sensorData(6)) << 8 Or sensorData(7), Short) / 6842
-                yAcc2 = CType(CShort(sensorData(8)) << 8 Or sensorData(9), Short) / 6842
-                zAcc2 = CType(CShort(sensorData(10)) << 8 Or sensorData(11), Short) / 6842
-                xAcc3 = CType(CShort(sensorData(12)) << 8 Or sensorData(13), Short) / 6842
-                yAcc3 = CType(CShort(sensorData(14)) << 8 Or sensorData(15), Short) / 6842
-                zAcc3 = CType(CShort(sensorData(16)) << 8 Or sensorData(17), Short) / 6842
-                xAcc4 = CType(CShort(sensorData(18)) << 8 Or sensorData(19), Short) / 6842
-                yAcc4 = CType(CShort(sensorData(20)) << 8 Or sensorData(21), Short) / 6842
-                zAcc4 = CType(CShort(sensorData(22)) << 8 Or sensorData(23), Short) / 6842
-                xAcc5 = CType(CShort(sensorData(24)) << 8 Or sensorData(25), Short) / 6842
-                yAcc5 = CType(CShort(sensorData(26)) << 8 Or sensorData(27), Short) / 6842
-                zAcc5 = CType(CShort(sensorData(28)) << 8 Or sensorData(29), Short) / 6842
+                xAcc1 = (CShort(sensorData(0)) << 8 Or sensorData(1)) / 6842
+                yAcc1 = (CShort(sensorData(2)) << 8 Or sensorData(3)) / 6842
+                zAcc1 = (CShort(sensorData(4)) << 8 Or sensorData(5)) / 6842
+                xAcc2 = (CShort(sensorData(6)) << 8 Or sensorData(7)) / 6842
+                yAcc2 = (CShort(sensorData(8)) << 8 Or sensorData(9)) / 6842
+                zAcc2 = (CShort(sensorData(10)) << 8 Or sensorData(11)) / 6842
+                xAcc3 = (CShort(sensorData(12)) << 8 Or sensorData(13)) / 6842
+                yAcc3 = (CShort(sensorData(14)) << 8 Or sensorData(15)) / 6842
+                zAcc3 = (CShort(sensorData(16)) << 8 Or sensorData(17)) / 6842
+                xAcc4 = (CShort(sensorData(18)) << 8 Or sensorData(19)) / 6842
+                yAcc4 = (CShort(sensorData(20)) << 8 Or sensorData(21)) / 6842
+                zAcc4 = (CShort(sensorData(22)) << 8 Or sensorData(23)) / 6842
+                xAcc5 = (CShort(sensorData(24)) << 8 Or sensorData(25)) / 6842
+                yAcc5 = (CShort(sensorData(26)) << 8 Or sensorData(27)) / 6842
+                zAcc5 = (CShort(sensorData(28)) << 8 Or sensorData(29)) / 6842
 
                 b2 = mSerial.ReadByte()
                 b3 = mSerial.ReadByte()
