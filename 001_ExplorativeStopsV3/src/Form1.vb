@@ -164,14 +164,14 @@ Public Class Form1
     ''' </summary>
     Private Sub DataReceivedHandler(sender As Object, e As SerialDataReceivedEventArgs)
         Dim ser As SerialPort = CType(sender, SerialPort)
-        Dim buffer As Integer = ser.BytesToRead
-        Dim data(buffer - 1) As Byte
+        Dim count As Integer = ser.BytesToRead
+        Dim data(count - 1) As Byte
         ' Read may return fewer bytes than BytesToRead reported; only those are kept.
-        buffer = ser.Read(data, 0, buffer)
-        ReDim Preserve data(buffer - 1)
+        count = ser.Read(data, 0, count)
+        ReDim Preserve data(count - 1)
         ' write to file
         Try
-            mFileWriter.Write(data, 0, buffer)
+            mFileWriter.Write(data, 0, count)
         Catch
 
         End Try
