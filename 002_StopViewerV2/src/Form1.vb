@@ -30,7 +30,7 @@ Public Class Form1
     Private boxBrush As New SolidBrush(Color.FromArgb(51, 241, 145, 109))
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        For i = 0 To 4
+        For i = 0 To SENSOR_COUNT - 1
             mSensor(i) = New Sensor()
         Next
         Me.Text = mFilename & "    -    Data index = " & TrackBar1.Value.ToString()
@@ -52,7 +52,7 @@ Public Class Form1
                     Dim message As String = System.Text.Encoding.ASCII.GetString(data)
                     Dim metaArray() As String = message.Split(Chr(13))
 
-                    For i = 0 To 4
+                    For i = 0 To SENSOR_COUNT - 1
                         Dim tmp() As String = metaArray(i + 1).Split(";")
                         ' Double.Parse uses the current culture, so the header's decimal separator
                         ' must match it.
@@ -164,7 +164,7 @@ Public Class Form1
                     ' sensor values; values 3, 4, 0, 0, 0 give 5.
                     For t As Integer = 0 To mSensor(0).GetLength - 1
                         Dim tmpDev As Double = 0.0
-                        For q As Integer = 0 To 4
+                        For q As Integer = 0 To SENSOR_COUNT - 1
                             tmpDev += mSensor(q).GetValue(t) * mSensor(q).GetValue(t)
                         Next
                         mAllSensorsSum(t) = Math.Sqrt(tmpDev)
@@ -548,7 +548,7 @@ Public Class Form1
                     Dim l As Long = mSensor(0).GetLength
                     For i = 0 To l - 1
                         Dim tmpDev As Double = 0.0
-                        For q = 0 To 4
+                        For q = 0 To SENSOR_COUNT - 1
                             ' Axis columns are written with the header offsets subtracted. The sum
                             ' columns use GetValue, and the last column repeats the combined
                             ' magnitude.
