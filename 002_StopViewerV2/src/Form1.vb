@@ -85,25 +85,24 @@ Public Class Form1
                         If byte1 = &H3C Then
                             data = reader.ReadBytes(30)
                             If data.Length = 30 Then
-                                Dim i As Integer = 0
                                 ' Each value is a big-endian 16-bit signed integer. The Short
                                 ' shift keeps only 16 bits, so a high byte of 0x80 or more gives a
                                 ' negative value, e.g. bytes FF FE give -2 / 6842.
-                                TP(0).X = ((CShort(data(i)) << 8) Or data(i + 1)) / 6842
-                                TP(0).Y = ((CShort(data(i + 2)) << 8) Or data(i + 3)) / 6842
-                                TP(0).Z = ((CShort(data(i + 4)) << 8) Or data(i + 5)) / 6842
-                                TP(1).X = ((CShort(data(i + 6)) << 8) Or data(i + 7)) / 6842
-                                TP(1).Y = ((CShort(data(i + 8)) << 8) Or data(i + 9)) / 6842
-                                TP(1).Z = ((CShort(data(i + 10)) << 8) Or data(i + 11)) / 6842
-                                TP(2).X = ((CShort(data(i + 12)) << 8) Or data(i + 13)) / 6842
-                                TP(2).Y = ((CShort(data(i + 14)) << 8) Or data(i + 15)) / 6842
-                                TP(2).Z = ((CShort(data(i + 16)) << 8) Or data(i + 17)) / 6842
-                                TP(3).X = ((CShort(data(i + 18)) << 8) Or data(i + 19)) / 6842
-                                TP(3).Y = ((CShort(data(i + 20)) << 8) Or data(i + 21)) / 6842
-                                TP(3).Z = ((CShort(data(i + 22)) << 8) Or data(i + 23)) / 6842
-                                TP(4).X = ((CShort(data(i + 24)) << 8) Or data(i + 25)) / 6842
-                                TP(4).Y = ((CShort(data(i + 26)) << 8) Or data(i + 27)) / 6842
-                                TP(4).Z = ((CShort(data(i + 28)) << 8) Or data(i + 29)) / 6842
+                                TP(0).X = ((CShort(data(0)) << 8) Or data(1)) / 6842
+                                TP(0).Y = ((CShort(data(2)) << 8) Or data(3)) / 6842
+                                TP(0).Z = ((CShort(data(4)) << 8) Or data(5)) / 6842
+                                TP(1).X = ((CShort(data(6)) << 8) Or data(7)) / 6842
+                                TP(1).Y = ((CShort(data(8)) << 8) Or data(9)) / 6842
+                                TP(1).Z = ((CShort(data(10)) << 8) Or data(11)) / 6842
+                                TP(2).X = ((CShort(data(12)) << 8) Or data(13)) / 6842
+                                TP(2).Y = ((CShort(data(14)) << 8) Or data(15)) / 6842
+                                TP(2).Z = ((CShort(data(16)) << 8) Or data(17)) / 6842
+                                TP(3).X = ((CShort(data(18)) << 8) Or data(19)) / 6842
+                                TP(3).Y = ((CShort(data(20)) << 8) Or data(21)) / 6842
+                                TP(3).Z = ((CShort(data(22)) << 8) Or data(23)) / 6842
+                                TP(4).X = ((CShort(data(24)) << 8) Or data(25)) / 6842
+                                TP(4).Y = ((CShort(data(26)) << 8) Or data(27)) / 6842
+                                TP(4).Z = ((CShort(data(28)) << 8) Or data(29)) / 6842
 
                                 data = reader.ReadBytes(3)
 
