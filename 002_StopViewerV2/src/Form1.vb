@@ -227,7 +227,7 @@ Public Class Form1
             ElseIf RadioButton6.Checked Then
                 DrawAllSensors()
             ElseIf RadioButton9.Checked Then
-                DrawALlSensorsFiltered()
+                DrawAllSensorsFiltered()
             End If
         End If
     End Sub
@@ -364,7 +364,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub DrawALlSensorsFiltered()
+    Private Sub DrawAllSensorsFiltered()
 
         Using g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.Transparent)
