@@ -589,7 +589,7 @@ Public Class Form1
         Dim state As CheckState = CheckState.NOT_DETACTED
         Dim confStop As Boolean = False
 
-        Dim consevativeCounterForStopCnd As Integer = 0
+        Dim consecutiveCounterForStopCnd As Integer = 0
         Dim consFlatCnt As Integer = 0
 
         Dim maxSkipped As Integer = 2
@@ -606,7 +606,7 @@ Public Class Form1
                     If tmpBool(i) = True Then
                         state = CheckState.CANDIDATE_FOUND
                         currentStartCndt = i
-                        consevativeCounterForStopCnd = 0
+                        consecutiveCounterForStopCnd = 0
                         consFlatCnt = 0
                         confStop = False
                     End If
@@ -614,7 +614,7 @@ Public Class Form1
                 Case CheckState.CANDIDATE_FOUND
                     ' confStop is computed before this sample is counted, so it lags one sample
                     ' behind the counter.
-                    If consevativeCounterForStopCnd > maxSkipped Then
+                    If consecutiveCounterForStopCnd > maxSkipped Then
                         confStop = True
                     Else
                         confStop = False
@@ -622,7 +622,7 @@ Public Class Form1
 
                     If tmpBool(i) = True Then
                         currentStopCndt = i
-                        consevativeCounterForStopCnd += 1
+                        consecutiveCounterForStopCnd += 1
                     Else
                         state = CheckState.RELEASE_CHECK
                         consFlatCnt = 0
@@ -633,7 +633,7 @@ Public Class Form1
                         ' Returning from RELEASE_CHECK keeps the start but resets the count, so
                         ' only the run after the gap decides confStop.
                         state = CheckState.CANDIDATE_FOUND
-                        consevativeCounterForStopCnd = 0
+                        consecutiveCounterForStopCnd = 0
                     Else
                         If consFlatCnt >= timeToCheck Then
                             state = CheckState.DETACTED
