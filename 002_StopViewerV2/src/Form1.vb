@@ -745,10 +745,10 @@ Public Class Form1
 
                         Dim subjNum As Integer = dlg.GetSubjectNumber
                         Dim padNum As Integer = dlg.GetPadNumber
-                        Dim trialNum As Integer = dlg.GetTrailNumber
+                        Dim trialNum As Integer = dlg.GetTrialNumber
                         ' Columns labelled [ms] receive sample indices and sample counts; no
                         ' conversion is made.
-                        Dim trailDur As Integer = mAllSensorsSum.Length
+                        Dim trialDur As Integer = mAllSensorsSum.Length
                         Dim expDate As String = dlg.GetDateOfExperiment
                         Dim expTime As String = dlg.GetTimeOfExperiment
                         For i = 0 To mEsList.Count - 1
@@ -757,7 +757,7 @@ Public Class Form1
                             ' For a stop at 10..20 this is 10.
                             Dim esTimeDiff As Integer = esStpTime - esSrtTime
                             sr.WriteLine(subjNum.ToString & ";" & expDate & ";" & expTime & ";" & padNum.ToString & ";" & trialNum.ToString &
-                                         ";" & trailDur.ToString & ";" & (i + 1).ToString & ";" & esSrtTime.ToString & ";" &
+                                         ";" & trialDur.ToString & ";" & (i + 1).ToString & ";" & esSrtTime.ToString & ";" &
                                          esStpTime.ToString & ";" & esTimeDiff.ToString)
                         Next
                     End Using

@@ -25,7 +25,7 @@ Public Class Metadaten
         Return CInt(NumericUpDown2.Value)
     End Function
 
-    Public Function GetTrailNumber() As Integer
+    Public Function GetTrialNumber() As Integer
         Return CInt(NumericUpDown3.Value)
     End Function
 
