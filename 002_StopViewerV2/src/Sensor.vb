@@ -6,7 +6,7 @@ Public Class Sensor
     Private mOffX As Double = 0
     Private mOffY As Double = 0
     Private mOffZ As Double = 0
-    Private mLenght As Long = 0
+    Private mLength As Long = 0
     ''' <summary>
     ''' One-element arrays, so Max, Min and index 0 return 0 before any data is set.
     ''' </summary>
@@ -25,7 +25,7 @@ Public Class Sensor
             Array.Copy(value, mX, value.Length)
             ' The length comes from whichever axis was set last. DoFilter reads all three axes up
             ' to this length, so they must match.
-            mLenght = value.Length
+            mLength = value.Length
         End Set
     End Property
 
@@ -33,7 +33,7 @@ Public Class Sensor
         Set(value As Double())
             ReDim mY(value.Length - 1)
             Array.Copy(value, mY, value.Length)
-            mLenght = value.Length
+            mLength = value.Length
         End Set
     End Property
 
@@ -41,7 +41,7 @@ Public Class Sensor
         Set(value As Double())
             ReDim mZ(value.Length - 1)
             Array.Copy(value, mZ, value.Length)
-            mLenght = value.Length
+            mLength = value.Length
         End Set
     End Property
 
@@ -51,25 +51,25 @@ Public Class Sensor
     ''' </summary>
     Public Sub DoFilter()
 
-        ReDim mXfiltered(mLenght - 1)
-        ReDim mYfiltered(mLenght - 1)
-        ReDim mZfiltered(mLenght - 1)
+        ReDim mXfiltered(mLength - 1)
+        ReDim mYfiltered(mLength - 1)
+        ReDim mZfiltered(mLength - 1)
 
         ' A new filter per axis per call, so no state carries across axes or repeated calls.
         Dim hpX As New HpFilter
         Dim hpY As New HpFilter
         Dim hpZ As New HpFilter
 
-        For xx As Long = 0 To mLenght - 1
+        For xx As Long = 0 To mLength - 1
             ' The offset is removed before filtering.
             mXfiltered(xx) = hpX.filter(mX(xx) - mOffX)
         Next
 
-        For xx As Long = 0 To mLenght - 1
+        For xx As Long = 0 To mLength - 1
             mYfiltered(xx) = hpY.filter(mY(xx) - mOffY)
         Next
 
-        For xx As Long = 0 To mLenght - 1
+        For xx As Long = 0 To mLength - 1
             mZfiltered(xx) = hpZ.filter(mZ(xx) - mOffZ)
         Next
 
@@ -143,7 +143,7 @@ Public Class Sensor
 
     Public ReadOnly Property GetLength As Integer
         Get
-            Return mLenght
+            Return mLength
         End Get
     End Property
 
