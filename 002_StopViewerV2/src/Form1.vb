@@ -670,14 +670,9 @@ Public Class Form1
         Dim _alpha As Integer = 31
         Dim len As Integer = input.Length
         Dim WinStop As Integer = (_alpha - 1) \ 2
-        Dim iStart As Integer
-        Dim iStop As Integer
 
         For ii As Integer = 0 To input.Length - 1
-            iStart = 0 - WinStop
-            iStop = WinStop
-
-            For j As Integer = iStart To iStop
+            For j As Integer = -WinStop To WinStop
                 Dim idx As Integer = ii + j
 
                 ' Edge windows sum only in-range samples but still divide by 31, so the first and
@@ -697,14 +692,9 @@ Public Class Form1
         Next
 
         ReDim filteredX(filteredX2.Length - 1)
-        Dim iStartY As Integer
-        Dim iStopY As Integer
 
         For ii As Integer = 0 To input.Length - 1
-            iStartY = 0 - WinStop
-            iStopY = WinStop
-
-            For j As Integer = iStartY To iStopY
+            For j As Integer = -WinStop To WinStop
                 Dim idx As Integer = ii + j
 
                 If Not (idx < 0) AndAlso Not (idx >= len) Then
