@@ -149,11 +149,11 @@ Public Class Form1
                     ' The plot window is IMG_W samples wide. This maximum keeps Value + IMG_W - 1
                     ' inside the data when there are at least IMG_W samples; for example, 5000
                     ' samples give a maximum of 3720, and the last window is 3720..4999.
-                    Dim va As Integer = mSensor(0).GetLength
-                    If va < IMG_W Then
-                        TrackBar1.Maximum = va
+                    Dim sampleCount As Integer = mSensor(0).GetLength
+                    If sampleCount < IMG_W Then
+                        TrackBar1.Maximum = sampleCount
                     Else
-                        TrackBar1.Maximum = va - IMG_W
+                        TrackBar1.Maximum = sampleCount - IMG_W
                     End If
 
                     ReDim mAllSensorsSum(mSensor(0).GetLength - 1)
