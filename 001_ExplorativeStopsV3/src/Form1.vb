@@ -130,10 +130,6 @@ Public Class Form1
             Else
                 MessageBox.Show("Connection failed." & vbCrLf & "No Device found...")
                 Button1.Text = "Connect"
-                If mSerial IsNot Nothing AndAlso mSerial.IsOpen Then
-                    mSerial.Close()
-                    mSerial.Dispose()
-                End If
                 mSerial = Nothing
             End If
 
